@@ -23,7 +23,7 @@ Public Class frmScoresTests
                                           "Cid" & Chr(2) & "z" & Chr(2) & "1500" & Chr(2), "Dee" & Chr(2) & "w" & Chr(2) & "7" & Chr(2)})
         Using frm As New frmScores
             frm.Show()
-            Dim scoreList As ListBox = frm.Controls("scoreList")
+            Dim scoreList = DirectCast(frm.Controls("scoreList"), ListBox)
             Assert.Equal({"1.    001500 - Cid", "2.    000120 - Ann", "3.    000095 - Bob", "4.    000007 - Dee"}, scoreList.Items.Cast(Of String)())
         End Using
     End Sub
