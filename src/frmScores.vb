@@ -31,21 +31,21 @@ Public Class frmScores
         'open a data stream if we can
         If File.Exists(scoreFile) Then
             Dim iCtr As Integer
-            Dim sr As New StreamReader(scoreFile)
-            'Read all entries into memory and rearrange their fields
-            inBuff = sr.ReadLine()
-            Do While Not inBuff Is Nothing
-                fLeft = InStr(1, inBuff, Chr(2))
-                fLeft = InStr(fLeft + 1, inBuff, Chr(2))
-                fRight = InStr(fLeft + 1, inBuff, Chr(2))
-                ' Fields are split by Chr(2). The third field moves to the front, so "Ann|x|120|"
-                ' becomes "120|Ann|x|" (| is Chr(2)). A line with fewer than three separators
-                ' gives Mid a negative length, which throws.
-                tmpScores(sScores) = Mid(inBuff, fLeft + 1, fRight - (fLeft + 1)) & Chr(2) & Mid(inBuff, 1, fLeft)
-                sScores += 1
+            Using sr As New StreamReader(scoreFile)
+                'Read all entries into memory and rearrange their fields
                 inBuff = sr.ReadLine()
-            Loop
-            sr.Close()
+                Do While Not inBuff Is Nothing
+                    fLeft = InStr(1, inBuff, Chr(2))
+                    fLeft = InStr(fLeft + 1, inBuff, Chr(2))
+                    fRight = InStr(fLeft + 1, inBuff, Chr(2))
+                    ' Fields are split by Chr(2). The third field moves to the front, so "Ann|x|120|"
+                    ' becomes "120|Ann|x|" (| is Chr(2)). A line with fewer than three separators
+                    ' gives Mid a negative length, which throws.
+                    tmpScores(sScores) = Mid(inBuff, fLeft + 1, fRight - (fLeft + 1)) & Chr(2) & Mid(inBuff, 1, fLeft)
+                    sScores += 1
+                    inBuff = sr.ReadLine()
+                Loop
+            End Using
 
             'Seperate scores
             For iCtr = 0 To sScores - 1

@@ -29,6 +29,20 @@ Public Class frmScoresTests
     End Sub
 
     <Fact>
+    Public Sub ClosesScoresFileWhenALineIsBad()
+        File.WriteAllText("scores.dat", "Ann" & Chr(2) & "x" & Chr(2) & "120" & vbLf)
+        Dim loadError As Exception = Nothing
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(sender, e) loadError = e.Exception
+        AddHandler Application.ThreadException, onError
+        Using frm As New frmScores
+            frm.Show()
+        End Using
+        RemoveHandler Application.ThreadException, onError
+        Assert.IsType(Of ArgumentException)(loadError)
+        File.Open("scores.dat", FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
+    End Sub
+
+    <Fact>
     Public Sub ShowsErrorBoxWhenScoresFileIsMissing()
         Dim boxSeen As Boolean = False
         Using boxWatcher As New Timer With {.Interval = 100}
