@@ -20,11 +20,11 @@ Public Class frmScores
         Dim tmpScores(maxScores) As String
         Dim sName As String
         Dim sScore As String
-        Dim sScores As Integer
+        Dim scoreCount As Integer
         Dim fLeft As Integer
         Dim fRight As Integer
 
-        sScores = 0
+        scoreCount = 0
         ListBox1.Items.Clear()
         scoreList.Items.Clear()
 
@@ -41,14 +41,14 @@ Public Class frmScores
                     ' Fields are split by Chr(2). The third field moves to the front, so "Ann|x|120|"
                     ' becomes "120|Ann|x|" (| is Chr(2)). A line with fewer than three separators
                     ' gives Mid a negative length, which throws.
-                    tmpScores(sScores) = Mid(inBuff, fLeft + 1, fRight - (fLeft + 1)) & Chr(2) & Mid(inBuff, 1, fLeft)
-                    sScores += 1
+                    tmpScores(scoreCount) = Mid(inBuff, fLeft + 1, fRight - (fLeft + 1)) & Chr(2) & Mid(inBuff, 1, fLeft)
+                    scoreCount += 1
                     inBuff = sr.ReadLine()
                 Loop
             End Using
 
             'Seperate scores
-            For iCtr = 0 To sScores - 1
+            For iCtr = 0 To scoreCount - 1
                 fLeft = InStr(1, tmpScores(iCtr), Chr(2))
                 fRight = InStr(fLeft + 1, tmpScores(iCtr), Chr(2))
                 sName = Mid(tmpScores(iCtr), fLeft + 1, fRight - (fLeft + 1))
